@@ -100,6 +100,7 @@ Public Class Prove
         elenco.ListBox1.SelectedItem = "amavo"
         Assert.Equal({"Eliminare la Parola: amavo"}, rispondi(AddressOf elenco.EliminaParolaToolStripMenuItem.PerformClick, "Yes"))
         Assert.Equal({"dormissero", "temerete"}, elenco.ListBox1.Items.Cast(Of String)())
+        Assert.DoesNotContain("temerete", File.ReadAllText(perc_file))
         Dim linee As String() = Nothing
         Assert.True(controlli_file(perc_file, perc_file_tmp, linee, firma_no_cript))
         Assert.Equal(tre_verbi.Take(5).Concat(tre_verbi.Skip(10)).Concat({firma_no_cript}), linee)
