@@ -25,12 +25,10 @@ Public Class Elenco
         ListBox1.Items.Clear()
         ' With a single line there are no words to show.
         If array_file.Length = 1 Then Exit Sub
-        Dim parola As String
         Dim indice As Long
         ' Each record is a word line followed by n_soluzioni solution lines; raising the loop
         ' index skips them so only words are listed. The last line is never read as a word.
         For indice = 0 To array_file.Length - 2 Step 1
-            parola = array_file(indice)
             ListBox1.Items.Add(array_file(indice))
             indice += n_soluzioni
         Next
