@@ -7,7 +7,7 @@ Public Class Elenco
     Private Sub EliminaParolaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminaParolaToolStripMenuItem.Click
         ' With no selection, SelectedItem is Nothing, which Visual Basic compares equal to "".
         If ListBox1.SelectedItem = "" Then
-            msgbox("Parola da Eliminare non Selezionata", MsgBoxStyle.Information, "Info")
+            MsgBox("Parola da Eliminare non Selezionata", MsgBoxStyle.Information, "Info")
             Exit Sub
         End If
         ' The file is checked before the user is asked to confirm.
@@ -53,7 +53,7 @@ Public Class Elenco
                     Next
                 Else
                     ' Stops before anything is written, so the file on disk is unchanged.
-                    msgbox("Numero delle parole di backup errato, Fine Lavoro!!", MsgBoxStyle.Information, "Info")
+                    MsgBox("Numero delle parole di backup errato, Fine Lavoro!!", MsgBoxStyle.Information, "Info")
                     flg_stop = True
                     Exit For
                 End If
